@@ -28,7 +28,7 @@ Public Class Form1
                 Do While UpdateForm.Visible = True 'loop until update check is complete
                     Application.DoEvents()
                 Loop
-                mainkey.SetValue("FirstRun", True, Microsoft.Win32.RegistryValueKind.String) ' write first run to registry
+                mainkey.SetValue("FirstRun", "True", Microsoft.Win32.RegistryValueKind.String) ' write first run to registry
             End If
 
             WebBrowser1.ScriptErrorsSuppressed = True ' fix the script errors
