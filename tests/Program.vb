@@ -1,7 +1,6 @@
 ' How the tests join the program: its own forms (My.Forms default instances), the server
 ' stand-in serving a copy of its site, and an answerer for the program's message boxes and
 ' trial prompt. All tests run on one STA thread, as the forms' default instances belong to it.
-Imports System.Diagnostics
 Imports System.Reflection
 
 <Assembly: Apartment(Threading.ApartmentState.STA)>
