@@ -99,9 +99,10 @@ Public Class Program
                 Prompts.Add(form.Controls.OfType(Of Label)().First().Text)
                 form.Controls.OfType(Of TextBox)().First().Text = "WRONG-SERIAL"
                 form.AcceptButton.PerformClick()
-            ElseIf TypeOf form Is Global.belratec.UpdateForm AndAlso ChannelsWhileUpdating < 0 AndAlso form.Visible AndAlso CType(form, Global.belratec.UpdateForm).Label4.Visible Then
-                ' The first run's update is done: the user closes it, and Form1_Load goes on.
-                UpdateLabel = CType(form, Global.belratec.UpdateForm).Label4.Text
+            ElseIf TypeOf form Is Global.belratec.UpdateForm AndAlso ChannelsWhileUpdating < 0 AndAlso form.Visible AndAlso (CType(form, Global.belratec.UpdateForm).Label4.Visible Or form.Text <> "Update") Then
+                ' The first run's update is done (or has failed, and says so in the title): the
+                ' user closes it, and Form1_Load goes on.
+                UpdateLabel = If(form.Text <> "Update", form.Text, CType(form, Global.belratec.UpdateForm).Label4.Text)
                 ChannelsWhileUpdating = Forms.Form1.TreeView1.Nodes.Count
                 form.Close()
             End If
