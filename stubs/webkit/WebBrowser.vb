@@ -11,7 +11,7 @@ Namespace Mono.WebKit
 
         Private html As String = ""
         Private address As String = "about:blank"
-        Private ReadOnly view As New Label With {.Dock = DockStyle.Fill, .BackColor = Drawing.Color.White}
+        Private ReadOnly view As New Label With {.Dock = DockStyle.Fill, .BackColor = Drawing.Color.White, .UseMnemonic = False}
 
         Public Function Load(handle As IntPtr, width As Integer, height As Integer) As Boolean Implements IWebBrowser.Load
             Control.FromHandle(handle).Controls.Add(view)
