@@ -14,6 +14,11 @@ Public Class ChannelTests
         form1.ByCountryToolStripMenuItem.PerformClick()
     End Sub
 
+    <TearDown>
+    Public Sub ResetTimer1()
+        form1.Timer1.Interval = 6000
+    End Sub
+
     Private Function Tree() As String()
         Return form1.TreeView1.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text & ": " & String.Join(", ", n.Nodes.Cast(Of TreeNode)().Select(Function(c) c.Text & " " & CStr(c.Tag)))).ToArray()
     End Function
@@ -61,7 +66,6 @@ Public Class ChannelTests
 
     <Test>
     Public Sub FavesAddViewAndRemoveTheSelectedChannel()
-        Program.Pump(Function() form1.Timer1.Enabled = False)
         form1.Timer1.Interval = 1
         form1.TreeView1.SelectedNode = form1.TreeView1.Nodes("USA").Nodes(0)
         form1.AddSelectedTrackToFavesToolStripMenuItem.PerformClick()
@@ -79,7 +83,6 @@ Public Class ChannelTests
         form1.RemoveSelectedFromFavesToolStripMenuItem.PerformClick()
         Assert.That(Tree(), [Is].EqualTo({"Musique Live: "}))
         Assert.That(Program.Messages, [Is].Empty)
-        form1.Timer1.Interval = 6000
     End Sub
 
     <Test>

@@ -72,7 +72,7 @@ Public Class Program
 
     ''' <summary>Starts the program once, as My.Application does: Form1 is shown, with a fresh registry.</summary>
     Public Shared Sub Start()
-        If Forms.Form1.Visible Or ChannelsWhileUpdating >= 0 Then Return
+        If StartMessages IsNot Nothing Then Return
         Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\Dont Pay TV", False)
         Forms.Form1.Show()
         StartMessages = Messages.ToArray()
