@@ -17,8 +17,10 @@ Public Class Program
     Public Shared Site As String
     ''' <summary>The texts of the message boxes answered so far.</summary>
     Public Shared Messages As New List(Of String)
-    ''' <summary>What the start saw: the trial prompts answered, and UpdateForm while Form1_Load waited.</summary>
+    ''' <summary>The trial prompts answered so far.</summary>
     Public Shared Prompts As New List(Of String)
+    ' What the start saw: its message boxes, what UpdateForm said when it was closed, and the
+    ' channels Form1 listed then, while Form1_Load waited for it.
     Public Shared StartMessages As String()
     Public Shared UpdateLabel As String
     Public Shared ChannelsWhileUpdating As Integer = -1
