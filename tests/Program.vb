@@ -25,7 +25,7 @@ Public Class Program
     Public Shared UpdateLabel As String
     Public Shared ChannelsWhileUpdating As Integer = -1
 
-    Private Shared server As Process
+    Private Shared server As Diagnostics.Process
     Private Shared WithEvents answerer As Timer
     Private Shared saved As String
 
@@ -48,7 +48,7 @@ Public Class Program
         listener.Start()
         Dim port As Integer = CType(listener.LocalEndpoint, Net.IPEndPoint).Port
         listener.Stop()
-        server = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(TestContext.CurrentContext.TestDirectory, "server.exe") & """ " & port & " """ & Site & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        server = Diagnostics.Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(TestContext.CurrentContext.TestDirectory, "server.exe") & """ " & port & " """ & Site & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         server.StandardOutput.ReadLine()
         Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:" & port)
         answerer = New Timer With {.Interval = 50, .Enabled = True}

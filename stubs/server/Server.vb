@@ -37,6 +37,8 @@ Module Server
             ' The customer list is a licence check: it lists no customer as valid.
             Case "vendor.example/customers.txt"
                 data = Encoding.UTF8.GetBytes("# customer list stand-in: no customer is listed as valid" & vbCrLf)
+            Case "rebrand.vendor.example/"
+                page = "<h1>Dont Pay TV</h1><p>TV and radio channels for your PC</p>"
             Case "rebrand.vendor.example/tvpc_url.php"
                 page = "<p>Watch TV and radio on your PC</p>"
             Case "rebrand.vendor.example/banners.php"
