@@ -23,3 +23,28 @@ Public Class StartTests
         Assert.That(form1.WebBrowser3.DocumentText, Does.Contain("Banner"))
     End Sub
 End Class
+Public Class TrialTests
+    <Test>
+    Public Sub TrialEndStopsThePlayerTellsTheUserAndClosesTheProgram()
+        Program.Start()
+        Dim form1 = Program.Forms.Form1
+        Dim closes As Integer = 0
+        ' The test's own FormClosing handler records the close and cancels it, so that
+        ' Form1_FormClosed's End does not end the test run.
+        Dim record As FormClosingEventHandler = Sub(sender, e)
+                                                    closes += 1
+                                                    e.Cancel = True
+                                                End Sub
+        AddHandler form1.FormClosing, record
+        Program.Messages.Clear()
+        form1.AxWindowsMediaPlayer1.URL = "mms://streams.tv.example/fr/canalinfo"
+        form1.Timer2.Interval = 1
+        form1.Timer2.Start()
+        Dim closed As Boolean = Program.Pump(Function() closes > 0)
+        RemoveHandler form1.FormClosing, record
+        Assert.That(closed, [Is].True)
+        Assert.That(form1.Timer2.Enabled, [Is].False)
+        Assert.That(form1.AxWindowsMediaPlayer1.URL, [Is].Empty)
+        Assert.That(Program.Messages.Single(), Does.StartWith("Your 15 mins trial has ended, You can re-run the program"))
+    End Sub
+End Class
