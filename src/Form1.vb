@@ -105,8 +105,8 @@ Public Class Form1
         AxWindowsMediaPlayer1.URL = "" ' Stops the channel from playing
         MsgBox("Your 15 mins trial has ended, You can re-run the program for another 15 mins or" & vbCrLf & _
                "Activate the program by re-running the program and entering a validserial number when prompted.", MsgBoxStyle.OkOnly)
-        ' Closing raises FormClosed, and End there exits the program.
         Me.Enabled = True ' Mono's WinForms ignores Close() on a disabled form, which Windows closes
+        ' Closing raises FormClosed, and End there exits the program.
         Me.Close() ' Close the program
     End Sub
     Private Sub ToolStripButton7_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton7.Click
