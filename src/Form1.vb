@@ -135,7 +135,8 @@ Public Class Form1
             While (ti = False) ' while the timer dosent equal completed
                 Application.DoEvents() ' do nothing
             End While
-            AxWindowsMediaPlayer1.URL = curchannel ' we load the url
+            ' A channel selected during the wait has replaced the buffer gif with its own URL.
+            If AxWindowsMediaPlayer1.URL = rebrandsite & "/online/connect.gif" Then AxWindowsMediaPlayer1.URL = curchannel ' we load the url
         End If
     End Sub
     Private Sub LinkLabel1_LinkClicked_1(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)

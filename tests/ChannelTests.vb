@@ -62,6 +62,17 @@ Public Class ChannelTests
         ' A country heading has no stream: selecting it leaves the player as it is.
         form1.TreeView1.SelectedNode = form1.TreeView1.Nodes("Germany")
         Assert.That(form1.AxWindowsMediaPlayer1.URL, [Is].EqualTo("mms://streams.tv.example/fr/canalinfo"))
+
+        ' A second channel chosen while the first one's buffer gif shows is the one that plays.
+        form1.Timer1.Interval = 1000
+        Dim second As New Timer With {.Interval = 200, .Enabled = True}
+        AddHandler second.Tick, Sub()
+                                    second.Stop()
+                                    form1.TreeView1.SelectedNode = form1.TreeView1.Nodes("France").Nodes(1)
+                                End Sub
+        form1.TreeView1.SelectedNode = form1.TreeView1.Nodes("France").Nodes(0)
+        second.Dispose()
+        Assert.That(form1.AxWindowsMediaPlayer1.URL, [Is].EqualTo("mms://streams.tv.example/fr/musiquelive"))
     End Sub
 
     <Test>
