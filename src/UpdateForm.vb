@@ -14,10 +14,12 @@ Public Class UpdateForm
                     Exit Sub
                 End If
                 .Network.DownloadFile(site & "tvradio.rar", root & "/tvradio", "", "", True, 1000, True)
-                .FileSystem.DeleteFile(root & "/tvchannels.xml")
-                .FileSystem.DeleteFile(root & "/radiochannels.xml")
-                .FileSystem.CopyFile(root & "/v.txt", root & "/ver.txt", True)
+                ' A failed unpack leaves the lists deleted and ver.txt as it was: the next update
+                ' finds them gone and unpacks them again.
+                If .FileSystem.FileExists(root & "/tvchannels.xml") Then .FileSystem.DeleteFile(root & "/tvchannels.xml")
+                If .FileSystem.FileExists(root & "/radiochannels.xml") Then .FileSystem.DeleteFile(root & "/radiochannels.xml")
                 AxUnRar1.Decompress(root & "/tvradio", root & "/")
+                .FileSystem.CopyFile(root & "/v.txt", root & "/ver.txt", True)
                 .FileSystem.DeleteFile(root & "/tvradio")
             End With
             Label4.Visible = True

@@ -38,7 +38,7 @@ Public Class UpdateTests
     End Sub
 
     <Test>
-    Public Sub UpdateSaysWhenTheVersionIsTheSameOrCannotBeRead()
+    Public Sub UpdateSaysWhenTheVersionIsTheSameOrAFileCannotBeReadAndRetriesAFailedUnpack()
         File.WriteAllText(Program.Beside("ver.txt"), "1.1")
         Dim before As String = File.ReadAllText(Program.Beside("tvchannels.xml"))
         Assert.That(Update().Label4.Text, [Is].EqualTo("You already have the latest version."))
@@ -49,5 +49,15 @@ Public Class UpdateTests
         Assert.That(Program.Messages.Single(), Does.StartWith("UpdateForm-Error: "))
         Assert.That(form.Label4.Visible, [Is].False)
         Assert.That(File.ReadAllText(Program.Beside("tvchannels.xml")), [Is].EqualTo(before))
+
+        ' An archive that cannot be unpacked leaves ver.txt as it was, so the next Update tries again.
+        Publish()
+        File.WriteAllText(Path.Combine(Program.Site, "tvradio.rar"), "not an archive")
+        Update()
+        File.Delete(Path.Combine(Program.Site, "tvradio.rar"))
+        Assert.That(Program.Messages.Single(), Does.StartWith("UpdateForm-Error: "))
+        Assert.That(File.ReadAllText(Program.Beside("ver.txt")), [Is].EqualTo("1.0"))
+        Assert.That(Update().Label4.Text, [Is].EqualTo("You Now Have The Latest Version."))
+        Assert.That(File.ReadAllText(Program.Beside("tvchannels.xml")), [Is].EqualTo(File.ReadAllText(Path.Combine(Program.Site, "tvchannels.xml"))))
     End Sub
 End Class

@@ -3,7 +3,8 @@
 ' (rebrand.vendor.example) and the video feed API (gdata.youtube.com). The program reaches it as
 ' its http proxy, and it answers by the host of each request; any other host gets 404.
 ' Usage: server.exe [port] [site folder]. The site folder holds what the site publishes
-' (tvchannels.xml, radiochannels.xml, v.txt, connect.gif) and the video catalogue (videos.txt).
+' (tvchannels.xml, radiochannels.xml, v.txt, connect.gif, and tvradio.rar where it publishes one
+' as it is) and the video catalogue (videos.txt).
 Imports System.IO
 Imports System.Net
 Imports System.Text
@@ -52,7 +53,9 @@ Module Server
             Case "rebrand.vendor.example/update/v.txt"
                 file = "v.txt"
             Case "rebrand.vendor.example/update/tvradio.rar"
-                data = Rar({"tvchannels.xml", "radiochannels.xml"})
+                ' An archive the site publishes is sent as it is, else one is built from its lists.
+                file = "tvradio.rar"
+                If Not IO.File.Exists(Path.Combine(site, file)) Then data = Rar({"tvchannels.xml", "radiochannels.xml"})
             Case Else
                 If url.Host = "gdata.youtube.com" AndAlso url.AbsolutePath.StartsWith("/feeds/api/") Then
                     data = Feed(url.AbsolutePath.Substring(11), query)
