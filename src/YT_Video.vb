@@ -133,17 +133,22 @@ Public Class YT_Video
             Dim vtitle As String = ""
             Dim vfile As String = ""
             ' A title and a Flash URL may arrive in either order. A node is added once both are
-            ' set, then both are reset for the next pair.
+            ' set, then both are reset for the next pair, and again at each entry's start and end.
             While XMLfile.Read()
                 Select Case XMLfile.Name
+                    Case "entry"
+                        ' An entry with no Flash URL leaves its title here, so it is dropped.
+                        vtitle = ""
+                        vfile = ""
                     Case "media:content"
                         ' Only Flash content is kept, because the player page embeds a SWF URL.
                         If XMLfile.GetAttribute("type") = "application/x-shockwave-flash" Then
                             vfile = XMLfile.GetAttribute("url")
                         End If
                     Case "media:title"
-                        ' ReadElementString moves the reader past the title's end tag.
-                        vtitle = XMLfile.ReadElementString()
+                        ' ReadString leaves the reader on the title's end tag, so the loop's Read
+                        ' goes on to the node after it, which may be the Flash URL.
+                        vtitle = XMLfile.ReadString()
                 End Select
                 If vtitle <> "" And vfile <> "" Then
                     ' The Tag stores the raw URL. TreeView1_AfterSelect encodes it when it is

@@ -21,7 +21,7 @@ Public Class VideoTests
         Dim video = Open()
         Assert.That(video.Text, [Is].EqualTo("Top Rated Videos"))
         Assert.That(Titles(video), [Is].EqualTo(Titles(video).OrderBy(Function(t) t, StringComparer.CurrentCulture).ToArray()))
-        Assert.That(Titles(video).Length, [Is].EqualTo(21))
+        Assert.That(Titles(video).Length, [Is].EqualTo(23))
 
         video.HorrorToolStripMenuItem.PerformClick()
         Assert.That(video.Text, [Is].EqualTo("Horror"))
@@ -35,6 +35,13 @@ Public Class VideoTests
         Assert.That(video.Text, [Is].EqualTo("Search : cat funny"))
         Assert.That(Titles(video), [Is].EqualTo({"Cats versus cucumbers"}))
         Assert.That(video.TreeView1.Nodes(0).Tag, [Is].EqualTo("http://videos.example/v/cat001?fs=1&hl=en"))
+
+        ' A video with no Flash URL is left out, and a Flash URL after its title is kept.
+        video.TextBox1.Text = "timelapse"
+        video.Button1.PerformClick()
+        Assert.That(video.TreeView1.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text & " " & CStr(n.Tag)), [Is].EqualTo({
+            "Canal timelapse http://videos.example/v/can023?fs=1&hl=en",
+            "Lighthouse timelapse http://videos.example/v/lig024?fs=1&hl=en"}))
 
         Program.Forms.Form1.ByCountryToolStripMenuItem1.PerformClick()
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(video.PictureBox2, {EventArgs.Empty})

@@ -83,10 +83,12 @@ Module Server
     ''' <summary>
     ''' An Atom feed from the catalogue: standardfeeds/top_rated, top_favorites and most_viewed
     ''' order it; videos?vq=words and videos/-/word/word keep the entries holding every word in
-    ''' their title or keywords. start-index and max-results pick the page.
+    ''' their title or keywords. start-index and max-results pick the page. Each URL of a video
+    ''' gets a media:content, Flash for http and the mobile format for rtsp; its media:title follows
+    ''' the first of them.
     ''' </summary>
     Private Function Feed(api As String, query As Specialized.NameValueCollection) As Byte()
-        ' Columns: title, Flash URL, keywords, rating, favourites, views.
+        ' Columns: title, URLs (split by spaces), keywords, rating, favourites, views.
         Dim videos = IO.File.ReadAllLines(Path.Combine(site, "videos.txt")).Where(Function(l) l <> "").Select(Function(l) l.Split(ControlChars.Tab))
         Dim words As String() = {}
         If api = "videos" Then
@@ -111,11 +113,14 @@ Module Server
                 writer.WriteStartElement("entry", atom)
                 writer.WriteElementString("title", atom, v(0))
                 writer.WriteStartElement("group", media)
-                writer.WriteStartElement("content", media)
-                writer.WriteAttributeString("url", v(1))
-                writer.WriteAttributeString("type", "application/x-shockwave-flash")
-                writer.WriteEndElement()
-                writer.WriteElementString("title", media, v(0))
+                Dim urls As String() = v(1).Split(" "c)
+                For i As Integer = 0 To urls.Length - 1
+                    writer.WriteStartElement("content", media)
+                    writer.WriteAttributeString("url", urls(i))
+                    writer.WriteAttributeString("type", If(urls(i).StartsWith("rtsp:"), "video/3gpp", "application/x-shockwave-flash"))
+                    writer.WriteEndElement()
+                    If i = 0 Then writer.WriteElementString("title", media, v(0))
+                Next
                 writer.WriteEndElement()
                 writer.WriteEndElement()
             Next
