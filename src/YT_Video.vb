@@ -110,12 +110,12 @@ Public Class YT_Video
     ''' ".../standardfeeds/top_rated?time=today&amp;start-index=1&amp;max-results=25".
     ''' </summary>
     Private Sub GetYTFeed(ByVal vsearch As String, ByVal vtype As String)
+        Dim XMLfile As Xml.XmlTextReader = Nothing
         Try
             Dim start As String = "http://gdata.youtube.com/feeds/api/"
             If vtype = "search" Then
-                ' Only spaces are converted, and other characters in the search text go into the
-                ' query as typed.
-                start = start & "videos?vq=" & vsearch.Replace(" ", "+") & "&"
+                ' The search text is URL-encoded: spaces become "+", and "&", "#" or "%" are escaped.
+                start = start & "videos?vq=" & System.Net.WebUtility.UrlEncode(vsearch) & "&"
             ElseIf vtype = "catsearch" Then
                 ' Each word of the category text becomes its own path segment.
                 start = start & "videos/-/" & vsearch.Replace(" ", "/") & "?"
@@ -123,12 +123,12 @@ Public Class YT_Video
                 start = start & "standardfeeds/" & vtype & "?time=today&"
             End If
             start = start & "start-index=1&max-results=25"
-            Dim XMLfile As New Xml.XmlTextReader(start)
+            XMLfile = New Xml.XmlTextReader(start)
             XMLfile.WhitespaceHandling = Xml.WhitespaceHandling.None
             XMLfile.DtdProcessing = Xml.DtdProcessing.Ignore
 
-            ' From here a failure leaves the list empty or partly filled. The catch only shows a
-            ' message.
+            ' From here a failure leaves the list empty or partly filled. The catch closes the
+            ' reader and shows a message.
             TreeView1.Nodes.Clear()
             Dim vtitle As String = ""
             Dim vfile As String = ""
@@ -162,6 +162,7 @@ Public Class YT_Video
             ' Sorts alphabetically by title, so the feed's own order is not kept.
             TreeView1.Sort()
         Catch ex As Exception
+            If XMLfile IsNot Nothing Then XMLfile.Close() ' a failed read still releases the feed's connection
             MsgBox("YT_Video_GetYTFeed-Error: " & ex.Message & vbCr)
         End Try
     End Sub
@@ -222,7 +223,7 @@ Public Class YT_Video
     End Sub
 
     Private Sub AnimationToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnimationToolStripMenuItem1.Click
-        Call GetYTFeed("AnimationTool Trailer", "catsearch")
+        Call GetYTFeed("Animation Trailer", "catsearch")
         Me.Text = AnimationToolStripMenuItem1.Text
     End Sub
 
