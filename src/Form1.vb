@@ -30,6 +30,7 @@ Public Class Form1
                 Loop
                 mainkey.SetValue("FirstRun", "True", Microsoft.Win32.RegistryValueKind.String) ' write first run to registry
             End If
+            mainkey.Close()
 
             WebBrowser1.ScriptErrorsSuppressed = True ' fix the script errors
             WebBrowser1.IsWebBrowserContextMenuEnabled = False ' fix the right click menu
@@ -159,6 +160,7 @@ Public Class Form1
                     TreeView1.Refresh()
                     showfaves()
                 End If
+                fav.Close()
             End If
         Catch ex As Exception
             MsgBox("You must select a channel before you can" & vbCrLf & "add it to faves")
@@ -174,6 +176,7 @@ Public Class Form1
                 ' missing name. Both end in the Catch message.
                 key = regkey.OpenSubKey("Software\" & appname & "\Faves\", True)
                 key.DeleteValue(TreeView1.SelectedNode.Text)
+                key.Close()
                 TreeView1.Nodes.Clear()
                 TreeView1.Refresh()
                 showfaves()
@@ -201,6 +204,7 @@ Public Class Form1
                 TreeView1.Nodes.Add(values(i)).Tag = fav.GetValue(values(i)) 'add the value (or item name to the treeview with the appropriate tag
                 Application.DoEvents() 'do nothing ie: pause the loop while other events take place
             Next
+            fav.Close()
         Catch ex As Exception 'show a message if the key wont open
             MsgBox("You must add some channels to the faves" & vbCrLf & "before you can view them") 'if we got a 'value does not exist' type error then show this error
         End Try
