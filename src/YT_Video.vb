@@ -45,15 +45,15 @@ Public Class YT_Video
 
     Private Sub TreeView1_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
         Try
-            Dim xyz As String = WebBrowser1.DocumentText
+            Dim page As String = WebBrowser1.DocumentText
             ' The URL is HTML-encoded before it goes into the page, so an "&" in its query string
             ' is written as "&amp;". A node with no Tag throws here and is reported by the catch
             ' below. GetYTFeed always sets a Tag.
             Dim vurl As String = System.Net.WebUtility.HtmlEncode(e.Node.Tag.ToString())
             ' Replace swaps every occurrence, so every place the page uses the URL gets the new
             ' clip.
-            xyz = xyz.Replace(swffile, vurl)
-            WebBrowser1.DocumentText = xyz
+            page = page.Replace(swffile, vurl)
+            WebBrowser1.DocumentText = page
             ' This must follow the Replace. It keeps the field equal to the text now in the page,
             ' otherwise the next selection would search for a string that is no longer there.
             swffile = vurl
