@@ -6,7 +6,7 @@ Module Functions
             DeleteSetting(key)
             result = True
         Catch ex As Exception
-            MsgBox("Functions_delRegKey-Error: " & ex.Message & Chr(13))
+            MsgBox("Functions_delRegKey-Error: " & ex.Message & vbCr)
         End Try
         Return result
     End Function
@@ -47,7 +47,7 @@ Module Functions
             Next i
             Form1.TreeView1.Update()
         Catch ex As Exception
-            MsgBox("Functions_DisplayChannels-Error: " & ex.Message & Chr(13))
+            MsgBox("Functions_DisplayChannels-Error: " & ex.Message & vbCr)
         End Try
 
     End Sub

@@ -25,7 +25,7 @@ Public Class UpdateForm
             Label4.Visible = True
             Refresh()
         Catch ex As Exception
-            MsgBox("UpdateForm-Error: " & ex.Message & Chr(13))
+            MsgBox("UpdateForm-Error: " & ex.Message & vbCr)
             Text = ex.Message
         End Try
     End Sub
