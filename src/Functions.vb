@@ -12,8 +12,7 @@ Module Functions
     End Function
 
     Public Sub DisplayChannels(ByVal display As String, ByVal type As String)
-        Dim y As Integer
-        Dim target As String = Nothing, previous As String = Nothing, id As String = Nothing
+        Dim target As String = Nothing, previous As String = Nothing
         Try
 
             If type = "tv" Then
@@ -28,22 +27,17 @@ Module Functions
             Dim dataset As New DataSet
             dataset.ReadXml(Application.StartupPath & "\" & target)
             Form1.TreeView1.Nodes.Clear()
-            y = 0
-            previous = ""
-            target = "a"
-            id = display
             Dim i As Integer = 0
-            Dim dtrow As DataRow() = dataset.Tables(0).Select("channel " & type, id & ", channel ASC")
+            Dim dtrow As DataRow() = dataset.Tables(0).Select("channel " & type, display & ", channel ASC")
             previous = ""
-            target = dtrow(0)(id)
+            target = dtrow(0)(display)
             For i = 0 To dtrow.Length - 1
                 If Not previous = target Then
-                    target = dtrow(i)(id)
+                    target = dtrow(i)(display)
                     Form1.TreeView1.Nodes.Add(target, target)
-                    y = y + 1
                 End If
                 Form1.TreeView1.Nodes.Item(target).Nodes.Add(dtrow(i).Item("channel")).Tag = dtrow(i).Item("streamurl")
-                If i < dtrow.Length - 1 Then previous = dtrow(i + 1).Item(id)
+                If i < dtrow.Length - 1 Then previous = dtrow(i + 1).Item(display)
             Next i
             Form1.TreeView1.Update()
         Catch ex As Exception
