@@ -1,5 +1,4 @@
 Public Class ExtrasForm
-    Dim appname = Form1.appname
     Dim rebrandsite = Form1.rebrandsite
 
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -1,5 +1,4 @@
 Module Functions
-    Dim appname As Object = Form1.appname
     Public Function delRegKey(ByVal key As String)
         Dim result As Boolean = False
         Try
