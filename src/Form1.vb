@@ -169,12 +169,10 @@ Public Class Form1
     Private Sub RemoveSelectedFromFavesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles RemoveSelectedFromFavesToolStripMenuItem.Click
         Try
             If TreeView1.SelectedNode.Text.Length > 1 Then
-                Dim regkey As Microsoft.Win32.RegistryKey
-                regkey = My.Computer.Registry.CurrentUser
                 Dim key As Microsoft.Win32.RegistryKey
                 ' OpenSubKey returns Nothing when no faves exist, and DeleteValue throws for a
                 ' missing name. Both end in the Catch message.
-                key = regkey.OpenSubKey("Software\" & appname & "\Faves\", True)
+                key = My.Computer.Registry.CurrentUser.OpenSubKey("Software\" & appname & "\Faves\", True)
                 key.DeleteValue(TreeView1.SelectedNode.Text)
                 key.Close()
                 TreeView1.Nodes.Clear()
