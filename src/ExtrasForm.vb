@@ -1,7 +1,7 @@
 Public Class ExtrasForm
     Dim rebrandsite = Form1.rebrandsite
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ExtrasForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         WebBrowser1.IsWebBrowserContextMenuEnabled = False
         WebBrowser1.WebBrowserShortcutsEnabled = False
         Try
